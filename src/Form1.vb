@@ -22,7 +22,7 @@ Public Class Form1
                                                                         "y   EURO RICAVO / BORSA", "1000   EURO RICAVO", "10  BORSE",
                                                                         "z   EURO GUADAGNO / BORSA", "300   EURO GUADAGNO", "10   BORSE",
                                                                         "30", "100", "70",
-                                                                        "x=(1000:10)-(300:10)", "10 e 300", "10 e 100", "100 e 30", "10", "300", "10", "1000",
+                                                                        "x=(1000:10)-(300:10)", "10 e 300", "10 e 1000", "100 e 30", "10", "300", "10", "1000",
                                                                         "DIVISIONE", "DIVISIONE", "SOTTRAZIONE", ":", ":", "-"}
 
     Dim domandaProblema As String = " spesa unitaria?"
@@ -362,6 +362,7 @@ Public Class Form1
             Label4.BackColor = Color.Azure
             Label6.Text = " PUNTI " & PUNTI & "     ERRORI N. " & ERRORE
             Label4.Text = "Riprova"
+            Label4.Visible = True
             Label7.BackColor = Color.Red
             With Label7
                 .Text = .Text + vbCrLf + "TUA RISPOSTA NON VALIDA -->  " & risposta & vbCrLf + "Prova ancora."
