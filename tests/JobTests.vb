@@ -9,11 +9,12 @@ Public Class JobTests
     ''' <summary>What Driver printed with these replies, then "EXIT" and its exit code.</summary>
     Shared Function Run(ParamArray replies As String()) As String
         Dim start As New Diagnostics.ProcessStartInfo("mono", String.Join(" ", {New Uri(GetType(Driver).Assembly.CodeBase).LocalPath}.Concat(replies).Select(Function(a) """" & a & """"))) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True}
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Using child = Diagnostics.Process.Start(start)
             Dim output = child.StandardOutput.ReadToEndAsync()
+            Dim errors = child.StandardError.ReadToEndAsync()
             If Not child.WaitForExit(30000) Then child.Kill() : child.WaitForExit()
-            Return output.Result & "EXIT " & child.ExitCode
+            Return output.Result & errors.Result & "EXIT " & child.ExitCode
         End Using
     End Function
 
@@ -49,6 +50,7 @@ Public Class JobTests
         Assert.Contains("Label2 [Control]: Problema n. 3 /  / Il commerciante  ha venduto 10  BORSE ricavando in tutto 1000 euro.", output)
         Dim asked = Questions(output)
         Assert.Equal(33, asked.Length)
+        Assert.Contains("Label3 [Control]: DOMANDA FINALE DEL PROBLEMA:  / NUMERO  DI  EURO SPESA UNITARIA?", asked(22))
         Assert.Contains("domanda n. 22:  ECCO LA DOMANDA --> /  / OPERAZIONE CON 10 E 1000 /", asked(23))
         Assert.Contains("lbSchema1 [Snow]: 70    x   EURO SPESA UNITARIA / 100  y   EURO RICAVO UNITARIO / 30  z   EURO GUADAGNO UNITARIO", asked(31))
         Assert.Contains("Label8 [Control]: Problema n. 3 /", asked(32))
