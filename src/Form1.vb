@@ -138,7 +138,7 @@ Public Class Form1
             Label3.Visible = False
 
             Button1.Visible = False
-            MsgBox("LEGGI IL TESTO DEL PROBLEMA", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Information)
+            MsgBox("LEGGI IL TESTO DEL PROBLEMA", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
             Label2.Visible = False
             lbSchema2.Visible = True
             lbSchema1.Visible = True
@@ -345,8 +345,8 @@ Public Class Form1
             Dim TTT As Integer
             For TTT = 1 To 15000
             Next
-            ' Help mode scores only 2 points and leaves ERRORElocale as it was.
-            If AIUTO = 1 Then PUNTI = PUNTI + 2 : Exit Sub
+            ' Help mode scores only 2 points.
+            If AIUTO = 1 Then PUNTI = PUNTI + 2 : ERRORElocale = 0 : Exit Sub
 
             ERRORElocale = 0
             PUNTI = PUNTI + 10

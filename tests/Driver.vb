@@ -1,8 +1,9 @@
 ''' <summary>
 ''' Runs Form1 as the program does and plays a user: it clicks Button2, then Button1, and answers each
 ''' MsgBox with its default button and each InputBox with the next reply of its arguments ("&lt;cancel&gt;"
-''' clicks Cancel). It prints what each dialog says and the visible controls of Form1 at that moment. With no
-''' replies it closes Form1 after the notice; when the replies run out it exits with code 2.
+''' clicks Cancel). It prints what each dialog says ([icon] where a MsgBox shows one) and the visible controls
+''' of Form1 at that moment. With no replies it closes Form1 after the notice; when the replies run out it
+''' exits with code 2.
 ''' </summary>
 Module Driver
     Dim replies As New Queue(Of String)
@@ -39,7 +40,8 @@ Module Driver
             answered = dialog
             Dim input = dialog.Controls.OfType(Of TextBox).FirstOrDefault()
             If input Is Nothing Then
-                Snapshot("MSG " & dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog))
+                Dim field = Function(name As String) dialog.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                Snapshot("MSG " & field("msgbox_text") & If(field("icon_image") Is Nothing, "", " [icon]"))
                 dialog.AcceptButton.PerformClick()
                 Return
             End If

@@ -45,8 +45,8 @@ Public Class JobTests
     Sub WorksTheThreeProblemsAndEnds()
         Dim output = WholeDemo.Value
         Dim messages = output.Split({"== MSG "}, StringSplitOptions.None).Skip(1).Select(Function(m) m.Split(ChrW(10))(0)).ToArray()
-        Assert.Equal({"LEGGI IL TESTO DEL PROBLEMA", "fine del problema", "LEGGI IL TESTO DEL PROBLEMA", "fine del problema",
-                      "LEGGI IL TESTO DEL PROBLEMA", "fine del problema", "FINE DEL LAVORO: ARRIVEDERCI "}, messages)
+        Assert.Equal({"LEGGI IL TESTO DEL PROBLEMA [icon]", "fine del problema", "LEGGI IL TESTO DEL PROBLEMA [icon]", "fine del problema",
+                      "LEGGI IL TESTO DEL PROBLEMA [icon]", "fine del problema", "FINE DEL LAVORO: ARRIVEDERCI "}, messages)
         Assert.Contains("Label2 [Control]: Problema n. 3 /  / Il commerciante  ha venduto 10  BORSE ricavando in tutto 1000 euro.", output)
         Dim asked = Questions(output)
         Assert.Equal(33, asked.Length)
