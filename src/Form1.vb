@@ -181,7 +181,7 @@ Public Class Form1
 
             ' The reply is ignored; any button moves on to the next problem.
             risposta = InputBox("Ecco il PROBLEMA COMPLETO " & vbCrLf & " ALTRO PROBLEMA CLICCA", , "NON SCRIVERE",
-                                Left + Width / 3+250, Top + 400)
+                                Left + Width / 3 + 250, Top + 400)
 
             ' problema was already incremented, so this is true after the third problem. giri then
             ' never passes 40.
@@ -323,7 +323,7 @@ Public Class Form1
         End If
 
 120:    risposta = InputBox(" ECCO LA DOMANDA -->" & vbCrLf & vbCrLf &
- quesito & vbCrLf & vbCrLf & "SCRIVI  C  PER USCIRE", "domanda n. " & dom, "Scrivi qui", Left + Width / 3+250, Top + 400)
+ quesito & vbCrLf & vbCrLf & "SCRIVI  C  PER USCIRE", "domanda n. " & dom, "Scrivi qui", Left + Width / 3 + 250, Top + 400)
 
         risposta = risposta.ToUpper
 
